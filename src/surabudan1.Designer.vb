@@ -435,7 +435,7 @@ Partial Class surabudan1
         Me.Combo3.Cursor = System.Windows.Forms.Cursors.Default
         Me.Combo3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Combo3.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Combo3.Items.AddRange(New Object() {"-180", "- 90", "    0", "  90", " 180"})
+        Me.Combo3.Items.AddRange(New Object() {"-180", " -90", "    0", "  90", " 180"})
         Me.Combo3.Location = New System.Drawing.Point(84, 40)
         Me.Combo3.Name = "Combo3"
         Me.Combo3.RightToLeft = System.Windows.Forms.RightToLeft.No

@@ -845,6 +845,10 @@ Friend Class surabudan1
 				For intCount = 0 To UBound(dblMoji)
 					Dummy = Kaiten_Calc(dblMoji, intCount) ' 文字列
 				Next intCount
+
+				For intCount = 0 To UBound(bytMoji_Houkou)
+					bytMoji_Houkou(intCount) = Moji_Kaiten(bytMoji_Houkou(intCount)) ' 文字列方向
+				Next intCount
 		End Select
 
 	End Sub
@@ -939,7 +943,7 @@ Friend Class surabudan1
 						' text moves by character height × scale instead.
 						Taisyoten(intCount, 0) = dblY_Hanten(Taisyoten(intCount, 0)) - Mojiretsu_Haba_Calc(strMoji(intCount), moji_Type)
 					Case Else
-						Taisyoten(intCount, 0) = dblY_Hanten(Taisyoten(intCount, 0)) + jwcts.JwcTempData.SudtHeader.strHch(moji_Type) * jwcts.JwcTempData.SudtHeader.strHs(CL.JwcTempData.SudtHeader.strDefGlay + 1)
+						Taisyoten(intCount, 0) = dblY_Hanten(Taisyoten(intCount, 0)) + jwcts.JwcTempData.SudtHeader.strHch(moji_Type) * jwcts.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
 				End Select
 
 			Case 2 '　－１、１
@@ -958,9 +962,9 @@ Friend Class surabudan1
 						Taisyoten(intCount, 1) = dblX_Hanten(Taisyoten(intCount, 1))
 					Case Else
 						If intCount = 2 Then
-							Taisyoten(intCount, 0) = Taisyoten(intCount, 0) - jwcts.JwcTempData.SudtHeader.strHch(moji_Type) * jwcts.JwcTempData.SudtHeader.strHs(CL.JwcTempData.SudtHeader.strDefGlay + 1)
+							Taisyoten(intCount, 0) = Taisyoten(intCount, 0) - jwcts.JwcTempData.SudtHeader.strHch(moji_Type) * jwcts.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
 						Else
-							Taisyoten(intCount, 0) = Taisyoten(intCount, 0) + Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(CL.JwcTempData.SudtHeader.strDefGlay + 1)
+							Taisyoten(intCount, 0) = Taisyoten(intCount, 0) + Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
 						End If
 						Taisyoten(intCount, 1) = dblX_Hanten(Taisyoten(intCount, 1))
 				End Select
@@ -1379,6 +1383,7 @@ Friend Class surabudan1
 							.Append("#")
 							.Append(vbCrLf)
 						End With
+						Sunpou_Sen.Length = 0 ' クリア文字を設定
 					End If
 			End Select
 		Next
@@ -1420,7 +1425,7 @@ Friend Class surabudan1
 			' character count as two half-width cells. Width = (bytes × strHcw / 2 + (bytes − 1) ×
 			' strHcd / 2) × layer scale. Example: "2,000" is 5 bytes; with strHcw 3, strHcd 0.5
 			' and scale 50 that is (7.5 + 1) × 50 = 425.
-			Mojiretsu_Haba_Calc = ((System.Text.Encoding.GetEncoding(932).GetByteCount(Mojiretsu) * .JwcTempData.SudtHeader.strHcw(Moji_Type) / 2) + (System.Text.Encoding.GetEncoding(932).GetByteCount(Mojiretsu) - 1) * .JwcTempData.SudtHeader.strHcd(Moji_Type) / 2) * .JwcTempData.SudtHeader.strHs(.JwcTempData.SudtHeader.strDefGlay + 1)
+			Mojiretsu_Haba_Calc = ((System.Text.Encoding.GetEncoding(932).GetByteCount(Mojiretsu) * .JwcTempData.SudtHeader.strHcw(Moji_Type) / 2) + (System.Text.Encoding.GetEncoding(932).GetByteCount(Mojiretsu) - 1) * .JwcTempData.SudtHeader.strHcd(Moji_Type) / 2) * .JwcTempData.SudtHeader.strHs(("&H" & .JwcTempData.SudtHeader.strDefGlay) + 1)
 		End With
 	End Function
 
@@ -1450,7 +1455,7 @@ Friend Class surabudan1
 			End If
 
 			dblMoji_X = (x(Kiten_1, 0) + (Math.Abs(x(Kiten_2, 0) - x(Kiten_1, 0)) - Mojiretsu_Haba_Calc(Str_moji, Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) / 2)
-			dblMoji_Y = x(Kiten_1, 1) + (Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(jwcts.JwcTempData.SudtHeader.strDefGlay + 1))
+			dblMoji_Y = x(Kiten_1, 1) + (Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(("&H" & jwcts.JwcTempData.SudtHeader.strDefGlay) + 1))
 		Else
 			If (Math.Abs(x(Kiten_2, 1) - x(Kiten_1, 1)) - Mojiretsu_Haba_Calc(Str_moji, Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) > 0 Then
 				blnMoji_Ichi = False
@@ -1458,7 +1463,7 @@ Friend Class surabudan1
 				blnMoji_Ichi = True
 			End If
 
-			dblMoji_X = x(Kiten_1, 0) - (Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(jwcts.JwcTempData.SudtHeader.strDefGlay + 1))
+			dblMoji_X = x(Kiten_1, 0) - (Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(("&H" & jwcts.JwcTempData.SudtHeader.strDefGlay) + 1))
 
 			dblMoji_Y = (x(Kiten_1, 1) + ((x(Kiten_2, 1) - x(Kiten_1, 1)) - Mojiretsu_Haba_Calc(Str_moji, Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) / 2)
 		End If
@@ -1511,7 +1516,7 @@ Friend Class surabudan1
 		Select Case Combo3.SelectedIndex
 			Case -1 ' なし
 				Moji_Kaiten = Moji_Houkou
-			Case 0, 4 ' ０°
+			Case 0, 4 ' -180° 180°
 				Select Case Moji_Houkou
 					Case 0 ' 上水平
 						Moji_Kaiten = 2
@@ -1519,7 +1524,7 @@ Friend Class surabudan1
 						Moji_Kaiten = 3
 				End Select
 
-			Case 1 '90°
+			Case 1 ' -90°
 				Select Case Moji_Houkou
 					Case 0 ' 上水平
 						Moji_Kaiten = 3
@@ -1527,9 +1532,9 @@ Friend Class surabudan1
 						Moji_Kaiten = 0
 				End Select
 
-			Case 2 ' 180° -180°
+			Case 2 ' 0°
 				Moji_Kaiten = Moji_Houkou
-			Case 3 ' -90°
+			Case 3 ' 90°
 				Select Case Moji_Houkou
 					Case 0 ' 上水平
 						Moji_Kaiten = 1
