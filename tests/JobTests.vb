@@ -28,20 +28,21 @@ Public Class JobTests
                 frm.Command1.PerformClick()
                 Assert.True(frm.IsDisposed)
             End Sub)
-        Dim records = Drawn().Split({vbCrLf}, StringSplitOptions.None)
+        Dim text = Drawn()
+        Dim records = text.Split({vbCrLf}, StringSplitOptions.None)
         ' hp1 (1000, 2000), group 1 at 1/50, surabudan2.dat distances 300 and FL mark 100.
         Assert.Equal({"lg1", "ly0", "lt5", "lc2", "100 2000 2900 2000"}, records.Take(5))
         For Each line In {"700 1800 1000 1800", "1000 1800 1000 1900", "1000 1900 2300 1900", "700 1650 2000 1650", "2000 1650 2000 1750", "2000 1750 2300 1750", "2900 2000 2850 2086.60254037844"}
             Assert.Contains(line, records)
         Next
         ' Extension lines in HIKIDASHIColor 3 from HANARE 2 × 50 and TSUKIDASHI 1 × 50.
-        Assert.Contains("lc3" & vbCrLf & "z3" & vbCrLf & "1000 2100 1000 2350", Drawn())
+        Assert.Contains("lc3" & vbCrLf & "z3" & vbCrLf & "1000 2100 1000 2350", text)
         Assert.Contains("lc10 13882323", records)
         Assert.Equal(3, records.Count(Function(r) r.StartsWith("sl ")))
-        Assert.Contains("pn4" & vbCrLf & "z3" & vbCrLf & "pt 1000 2300" & vbCrLf & "z3" & vbCrLf & "pt 2000 2300", Drawn())
+        Assert.Contains("pn4" & vbCrLf & "z3" & vbCrLf & "pt 1000 2300" & vbCrLf & "z3" & vbCrLf & "pt 2000 2300", text)
         ' Five dimensions, each its own line and value, in the stand-in's font, text type 3 and colour 2.
         Assert.Equal(5, records.Count(Function(r) r = "msg"))
-        Assert.Contains("cn""$<ＭＳ ゴシック>" & vbCrLf & "cn3" & vbCrLf & "lt1" & vbCrLf & "lc2" & vbCrLf & "msg" & vbCrLf & "1000 2300 2000 2300" & vbCrLf & "cs 1287.5 2400 100 0 ""1,000" & vbCrLf & "#", Drawn())
+        Assert.Contains("cn""$<ＭＳ ゴシック>" & vbCrLf & "cn3" & vbCrLf & "lt1" & vbCrLf & "lc2" & vbCrLf & "msg" & vbCrLf & "1000 2300 2000 2300" & vbCrLf & "cs 1287.5 2400 100 0 ""1,000" & vbCrLf & "#", text)
         Assert.Contains("ch 3000 2000 100 0 ""2FL", records)
         Assert.Equal("1000", File.ReadAllLines("surabudan.dat")(1))
     End Sub
