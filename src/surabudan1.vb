@@ -1522,6 +1522,10 @@ Friend Class surabudan1
 						Moji_Kaiten = 2
 					Case 1 ' 下垂直
 						Moji_Kaiten = 3
+					Case 2 ' 下水平
+						Moji_Kaiten = 0
+					Case 3 ' 上垂直
+						Moji_Kaiten = 1
 				End Select
 
 			Case 1 ' -90°
@@ -1530,6 +1534,10 @@ Friend Class surabudan1
 						Moji_Kaiten = 3
 					Case 1 ' 下垂直
 						Moji_Kaiten = 0
+					Case 2 ' 下水平
+						Moji_Kaiten = 1
+					Case 3 ' 上垂直
+						Moji_Kaiten = 2
 				End Select
 
 			Case 2 ' 0°
@@ -1540,6 +1548,10 @@ Friend Class surabudan1
 						Moji_Kaiten = 1
 					Case 1 ' 下垂直
 						Moji_Kaiten = 2
+					Case 2 ' 下水平
+						Moji_Kaiten = 3
+					Case 3 ' 上垂直
+						Moji_Kaiten = 0
 				End Select
 		End Select
 	End Function

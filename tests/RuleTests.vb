@@ -45,6 +45,17 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub Rotation_AfterAMirror_KeepsTheMirroredTextDirections()
+        Dim plain = Draw(Sub(frm)
+                         End Sub).Where(Function(r) r.StartsWith("cs "))
+        Dim records = Draw(Sub(frm)
+                               frm.Combo2.SelectedIndex = 2
+                               frm.Combo3.SelectedIndex = 0
+                           End Sub)
+        Assert.Equal(plain, records.Where(Function(r) r.StartsWith("cs ")))
+    End Sub
+
+    <Fact>
     Public Sub Draw_InLayerGroupA_TakesTheScaleOfGroupA()
         File.WriteAllText("jwc_temp.txt", File.ReadAllText("jwc_temp.txt").Replace("hs 1 50 1 1 1 1 1 1 1 1 1", "hs 1 1 1 1 1 1 1 1 1 1 50").Replace("lg1", "lgA"))
         Dim records = Draw(Sub(frm)
