@@ -375,7 +375,7 @@ Friend Class surabudan1
 		End If
 
 		' 段差値のチェック
-		If TextBox1.Text - TextBox3.Text < 0 Then
+		If Val(TextBox1.Text) - Val(TextBox3.Text) < 0 Then
 			MsgBox("【左側床レベル≦右側床レベル】が作成条件です。反転で処理してください。", MsgBoxStyle.Critical, Me.Text)
 			TextBox1.Focus()
 			blnError = True
@@ -599,7 +599,7 @@ Friend Class surabudan1
 		dblHikidashi_0(2, 1) = dblHikidashi_0(0, 1)
 
 		dblHikidashi_0(3, 0) = dblHikidashi_0(2, 0)
-		dblHikidashi_0(3, 1) = dblTen_0(0, 1)
+		dblHikidashi_0(3, 1) = dblHikidashi_0(1, 1)
 
 
 		' 引出後の座標セット
@@ -681,9 +681,9 @@ Friend Class surabudan1
 					If (blnMoji_Ichi(strMoji(intCount), dblTen_1, 1, 2, "y")) = False Then
 						dblMoji(intCount, 1) = dblMoji_Y
 					Else
-						' When the text does not fit, it starts one text width below the second
-						' point.
-						dblMoji(intCount, 1) = dblTen_1(1, 1) - Mojiretsu_Haba_Calc(strMoji(intCount), Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)
+						' When the text does not fit, it starts one text width below the lower
+						' point, as on the right.
+						dblMoji(intCount, 1) = dblTen_1(2, 1) - Mojiretsu_Haba_Calc(strMoji(intCount), Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)
 					End If
 					dblMoji(intCount, 0) = dblTen_1(1, 0) - dblHanare
 					bytMoji_Houkou(intCount) = 1
@@ -1780,9 +1780,9 @@ Friend Class surabudan1
 
 		' ■　線種取得
 		If Combo5(intCount).SelectedIndex = -1 Then
-			dummy_lc = CL.JwcTempData.SudtHeader.strDefLineType ' 標準線種
+			dummy_lt = CL.JwcTempData.SudtHeader.strDefLineType ' 標準線種
 		Else
-			dummy_lc = Combo5(intCount).SelectedIndex
+			dummy_lt = Combo5(intCount).SelectedIndex
 		End If
 
 	End Sub

@@ -20,7 +20,7 @@ Public Class RuleTests
         Assert.Contains("700 1650 2300 1650", records)
         Assert.Equal(1, records.Count(Function(r) r.StartsWith("sl ")))
         Assert.Equal({"pt 400 2000", "pt 400 1800", "pt 400 1650"}, records.Where(Function(r) r.StartsWith("pt ")))
-        Assert.Equal({"cs 300 2000 0 100 ""200", "cs 300 1550 0 100 ""150"}, records.Where(Function(r) r.StartsWith("cs ")))
+        Assert.Equal({"cs 300 2000 0 100 ""200", "cs 300 1400 0 100 ""150"}, records.Where(Function(r) r.StartsWith("cs ")))
     End Sub
 
     <Fact>
@@ -74,6 +74,13 @@ Public Class RuleTests
             End Sub)
         Assert.Contains("【左側床レベル≦右側床レベル】", Messages.Single())
         Assert.False(File.Exists("temp.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub InputCheck_ReadsABlankLevelAsZero()
+        Dim records = Draw(Sub(frm) frm.TextBox3.Text = "")
+        Assert.Empty(Messages)
+        Assert.Contains("1000 2000 2300 2000", records)
     End Sub
 
     <Fact>

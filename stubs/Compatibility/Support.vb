@@ -2,10 +2,14 @@
 
 Public Module Support
     ''' <summary>
-    ''' Formats through the Visual Basic runtime; a numeric string is formatted as the number.
+    ''' Formats through the Visual Basic runtime; a numeric string is formatted as the number, any
+    ''' other string is returned as it is.
     ''' </summary>
     Public Function Format(ByVal Expression As Object, Optional ByVal Style As String = "") As String
-        If TypeOf Expression Is String AndAlso Microsoft.VisualBasic.Information.IsNumeric(Expression) Then Expression = CDbl(Expression)
+        If TypeOf Expression Is String Then
+            If Not Microsoft.VisualBasic.Information.IsNumeric(Expression) Then Return CStr(Expression)
+            Expression = CDbl(Expression)
+        End If
         Return Microsoft.VisualBasic.Strings.Format(Expression, Style)
     End Function
 
