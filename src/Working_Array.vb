@@ -28,7 +28,7 @@ Module Working_Array
     '消える寸法線を描く時の線色
     Public udtDotColor As Integer
 
-    Public CL As New jwc_tenp_read
+    Public CL As New jwc_temp_read
 
     '「色指定」
     Public ColorType(10) As System.Drawing.Color

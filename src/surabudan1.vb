@@ -5,7 +5,7 @@ Friend Class surabudan1
 
 
 	Dim dblKizyun_Sen(1, 1) As Double ' 基準線座標保管
-	Dim CL As New jwc_tenp_read
+	Dim CL As New jwc_temp_read
 
 	Dim dblSurabu_Upper(3, 1) As Double ' スラブ上座標保管
 	Dim dblSurabu_Lower(3, 1) As Double ' スラブ下座標保管
@@ -921,7 +921,7 @@ Friend Class surabudan1
 
 	' 文字列座標反転計算
 	Public Function Hanten_Moji_Calc(ByRef Taisyoten(,) As Double, ByVal intCount As Short) As Boolean
-		Dim jwcts As jwc_tenp_read = CL
+		Dim jwcts As jwc_temp_read = CL
 		Dim moji_Type As Short
 
 		Select Case intCount
@@ -1419,7 +1419,7 @@ Friend Class surabudan1
 	''' </summary>
 	''' <returns></returns>
 	Public Function Mojiretsu_Haba_Calc(ByVal Mojiretsu As String, ByVal Moji_Type As Short) As Double
-		Dim jwcts As jwc_tenp_read = CL
+		Dim jwcts As jwc_temp_read = CL
 		With jwcts
 			' Drawn width of a string. Shift-JIS (code page 932) byte count makes a full-width
 			' character count as two half-width cells. Width = (bytes × strHcw / 2 + (bytes − 1) ×
@@ -1443,7 +1443,7 @@ Friend Class surabudan1
 		' does not. Either way dblMoji_X/Y get a start that centres the text on the span, offset
 		' sideways by dblHANARE × scale. Example: span 200 and text width 120 give a start 40 in
 		' from the first point.
-		Dim jwcts As jwc_tenp_read = CL
+		Dim jwcts As jwc_temp_read = CL
 
 		blnMoji_Ichi = False
 

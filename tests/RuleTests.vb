@@ -111,7 +111,7 @@ Public Class RuleTests
     Public Sub JwcTemp_IsParsedIntoTheHeader()
         File.WriteAllText("jwc_temp.txt", "hq" & vbCrLf & "# lg9" & vbCrLf & "hs 1 2 3 4 5 6 7 8 9 10 11 12 13 14 15 16" & vbCrLf & "hcw 1 2 3" & vbCrLf & "hch 4 5" & vbCrLf & "hcd 0.5" & vbCrLf &
                           "hp1 10 20" & vbCrLf & "hp2 -5.5 6" & vbCrLf & "lgF" & vbCrLf & "lyA" & vbCrLf & "lc7" & vbCrLf & "lt3" & vbCrLf & "cn4" & vbCrLf & "cn""$<ＭＳ 明朝>" & vbCrLf, Text.Encoding.GetEncoding("Shift_JIS"))
-        Dim reader As New Global.Project1.jwc_tenp_read
+        Dim reader As New Global.Project1.jwc_temp_read
         Assert.True(reader.Jwc_Temp_Get("jwc_temp.txt", 0))
         With reader.JwcTempData.SudtHeader
             Assert.Equal("16", .strHs(16))
@@ -125,7 +125,7 @@ Public Class RuleTests
     <Fact>
     Public Sub JwcTemp_MissingStopsTheProgramWithItsMessage()
         File.Delete("jwc_temp.txt")
-        Assert.False(New Global.Project1.jwc_tenp_read().Jwc_Temp_Get("jwc_temp.txt", 0))
+        Assert.False(New Global.Project1.jwc_temp_read().Jwc_Temp_Get("jwc_temp.txt", 0))
         Run(Sub(frm) Assert.True(frm.IsDisposed))
         Assert.Contains("jwc_temp.txt", Messages.Single())
     End Sub

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Reads the drawing header that Jw_cad writes to jwc_temp.txt (Shift_JIS, one record a line).
 ''' </summary>
-Public Class jwc_tenp_read
+Public Class jwc_temp_read
 
     Public Structure JwcHeader
         Public strHs() As String ' hs: strHs(k + 1) is the scale of layer group k
