@@ -221,7 +221,7 @@ Friend Class surabudan1
 		GetSunpoState()
 
 		' 寸法値取得
-		dblHanare = StringLenth.Moji_Wide("000", CL.JwcTempData.SudtHeader.strHcw(Working_Array.JwwSunpo.JwwSunpoState.intMOJINO), CL.JwcTempData.SudtHeader.strHcd(Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) * dblGlayScale
+		dblHanare = StringLength.Moji_Wide("000", CL.JwcTempData.SudtHeader.strHcw(Working_Array.JwwSunpo.JwwSunpoState.intMOJINO), CL.JwcTempData.SudtHeader.strHcd(Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) * dblGlayScale
 
 		If Working_Array.JwwColor.GetColor Then
 			blnColorCahngeMode = True

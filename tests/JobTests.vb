@@ -99,6 +99,6 @@ Public Class JobTests
         Assert.Equal("bc", Global.Project1.VBStrings.Right("abc", 2))
         Assert.Equal(3, Global.Project1.VBStrings.LenB("aあ"))
         ' The width of "000" in text type 3 (width 3, spacing 0.5): 3 × 3 / 2 + 2 × 0.5 / 2.
-        Assert.Equal(5.0, Global.Project1.StringLenth.Moji_Wide("000", 3, 0.5))
+        Assert.Equal(5.0, Global.Project1.StringLength.Moji_Wide("000", 3, 0.5))
     End Sub
 End Class
