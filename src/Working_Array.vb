@@ -14,7 +14,7 @@ Module Working_Array
 
     'JWW図面情報（スラブ線色）
     Public udtSunpoColorNo As Integer
-    Public udtSnupoTenColorNo As Integer
+    Public udtSunpoTenColorNo As Integer
     Public udtSunpoLineNo As Integer
     Public udtSunpoColorHikidashiNo As Integer
     Public udtSunpoCnName As Integer 

@@ -52,7 +52,7 @@ Friend Class surabudan1
 	Dim blnError As Boolean ' エラーの確認
 
 
-	Dim blnColorCahngeMode As Boolean ' 色指定の確認
+	Dim blnColorChangeMode As Boolean ' 色指定の確認
 	Dim udtCc As Integer
 
 	' 図面情報保管変数
@@ -224,7 +224,7 @@ Friend Class surabudan1
 		dblHanare = StringLength.Moji_Wide("000", CL.JwcTempData.SudtHeader.strHcw(Working_Array.JwwSunpo.JwwSunpoState.intMOJINO), CL.JwcTempData.SudtHeader.strHcd(Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) * dblGlayScale
 
 		If Working_Array.JwwColor.GetColor Then
-			blnColorCahngeMode = True
+			blnColorChangeMode = True
 
 			With Working_Array.JwwColor
 				Dim strTempColor() As String
@@ -253,7 +253,7 @@ Friend Class surabudan1
 				Working_Array.BackColorType = Color.FromArgb(strTempColor(0), strTempColor(1), strTempColor(2))
 			End With
 		Else
-			blnColorCahngeMode = False
+			blnColorChangeMode = False
 		End If
 
 		' UPGRADE_WARNING: オブジェクト strMojiStr() の下限は、同等の Visual Basic .NET 配列の下限より大きい可能性があります。 詳細は 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="92AFD559-655C-452C-8AA3-02B080F8AEE6"' をクリックしてください。
