@@ -11,7 +11,6 @@ Friend Class surabudan1
 	Dim dblSurabu_Lower(3, 1) As Double ' スラブ下座標保管
 	Dim blnSurabu_Dansa As Boolean ' 段差の確認
 	Dim dblFL_Mark(2, 1) As Double ' FLマーク座標保管
-	Dim dblPai As Double = 3.141592653589793
 	Dim dblTen_0(1, 1) As Double  ' 寸法点保管配列
 	Dim dblTen_1(2, 1) As Double  ' 寸法点保管配列
 	Dim dblTen_2(2, 1) As Double  ' 寸法点保管配列
@@ -540,12 +539,12 @@ Friend Class surabudan1
 		dblFL_Mark(0, 0) = dblKizyun_Sen(1, 0)
 		dblFL_Mark(0, 1) = dblKizyun_Sen(1, 1)
 
-		dblFL_Mark(1, 0) = dblFL_Mark(0, 0) - Math.Cos(60 * dblPai / 180) * dblSp2_6
+		dblFL_Mark(1, 0) = dblFL_Mark(0, 0) - Math.Cos(60 * Math.PI / 180) * dblSp2_6
 		' Triangle with its apex on the right end of the reference line and sides at 60°. With
 		' dblSp2_6 = 100 the other two corners lie 50 either side of the apex and 86.6 above it.
-		dblFL_Mark(1, 1) = dblFL_Mark(0, 1) + Math.Sin(60 * dblPai / 180) * dblSp2_6
+		dblFL_Mark(1, 1) = dblFL_Mark(0, 1) + Math.Sin(60 * Math.PI / 180) * dblSp2_6
 
-		dblFL_Mark(2, 0) = dblFL_Mark(0, 0) + Math.Cos(60 * dblPai / 180) * dblSp2_6
+		dblFL_Mark(2, 0) = dblFL_Mark(0, 0) + Math.Cos(60 * Math.PI / 180) * dblSp2_6
 		dblFL_Mark(2, 1) = dblFL_Mark(1, 1)
 
 		' スラブ部分の寸法点
@@ -887,8 +886,8 @@ Friend Class surabudan1
 		' Rotation about (dblKitenX, dblKitenY) by the selected Combo3 item. The angle is
 		' converted from the item text, so the items must stay numeric. At 90° a point at offset
 		' (100, 0) moves to offset (0, 100).
-		dblTarget(0, 0) = Math.Cos(VB6.GetItemString(Combo3, Combo3.SelectedIndex) * dblPai / 180) * dblRotates_X - Math.Sin(VB6.GetItemString(Combo3, Combo3.SelectedIndex) * dblPai / 180) * dblRotates_Y + dblKitenX
-		dblTarget(0, 1) = Math.Sin(VB6.GetItemString(Combo3, Combo3.SelectedIndex) * dblPai / 180) * dblRotates_X + Math.Cos(VB6.GetItemString(Combo3, Combo3.SelectedIndex) * dblPai / 180) * dblRotates_Y + dblKitenY
+		dblTarget(0, 0) = Math.Cos(VB6.GetItemString(Combo3, Combo3.SelectedIndex) * Math.PI / 180) * dblRotates_X - Math.Sin(VB6.GetItemString(Combo3, Combo3.SelectedIndex) * Math.PI / 180) * dblRotates_Y + dblKitenX
+		dblTarget(0, 1) = Math.Sin(VB6.GetItemString(Combo3, Combo3.SelectedIndex) * Math.PI / 180) * dblRotates_X + Math.Cos(VB6.GetItemString(Combo3, Combo3.SelectedIndex) * Math.PI / 180) * dblRotates_Y + dblKitenY
 
 	End Function
 
