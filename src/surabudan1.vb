@@ -920,12 +920,11 @@ Friend Class surabudan1
 
 	' 文字列座標反転計算
 	Public Function Hanten_Moji_Calc(ByRef Taisyoten(,) As Double, ByVal intCount As Short) As Boolean
-		Dim jwcts As jwc_temp_read = CL
 		Dim moji_Type As Short
 
 		Select Case intCount
 			Case 12, 13, 15, 16
-				moji_Type = jwcts.JwcTempData.SudtHeader.strDefMojiType
+				moji_Type = CL.JwcTempData.SudtHeader.strDefMojiType
 			Case Else
 				moji_Type = Working_Array.JwwSunpo.JwwSunpoState.intMOJINO
 		End Select
@@ -942,7 +941,7 @@ Friend Class surabudan1
 						' text moves by character height × scale instead.
 						Taisyoten(intCount, 0) = dblY_Hanten(Taisyoten(intCount, 0)) - Mojiretsu_Haba_Calc(strMoji(intCount), moji_Type)
 					Case Else
-						Taisyoten(intCount, 0) = dblY_Hanten(Taisyoten(intCount, 0)) + jwcts.JwcTempData.SudtHeader.strHch(moji_Type) * jwcts.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
+						Taisyoten(intCount, 0) = dblY_Hanten(Taisyoten(intCount, 0)) + CL.JwcTempData.SudtHeader.strHch(moji_Type) * CL.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
 				End Select
 
 			Case 2 '　－１、１
@@ -961,9 +960,9 @@ Friend Class surabudan1
 						Taisyoten(intCount, 1) = dblX_Hanten(Taisyoten(intCount, 1))
 					Case Else
 						If intCount = 2 Then
-							Taisyoten(intCount, 0) = Taisyoten(intCount, 0) - jwcts.JwcTempData.SudtHeader.strHch(moji_Type) * jwcts.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
+							Taisyoten(intCount, 0) = Taisyoten(intCount, 0) - CL.JwcTempData.SudtHeader.strHch(moji_Type) * CL.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
 						Else
-							Taisyoten(intCount, 0) = Taisyoten(intCount, 0) + Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
+							Taisyoten(intCount, 0) = Taisyoten(intCount, 0) + Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * CL.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)
 						End If
 						Taisyoten(intCount, 1) = dblX_Hanten(Taisyoten(intCount, 1))
 				End Select
@@ -1418,8 +1417,7 @@ Friend Class surabudan1
 	''' </summary>
 	''' <returns></returns>
 	Public Function Mojiretsu_Haba_Calc(ByVal Mojiretsu As String, ByVal Moji_Type As Short) As Double
-		Dim jwcts As jwc_temp_read = CL
-		With jwcts
+		With CL
 			' Drawn width of a string. Shift-JIS (code page 932) byte count makes a full-width
 			' character count as two half-width cells. Width = (bytes × strHcw / 2 + (bytes − 1) ×
 			' strHcd / 2) × layer scale. Example: "2,000" is 5 bytes; with strHcw 3, strHcd 0.5
@@ -1442,8 +1440,6 @@ Friend Class surabudan1
 		' does not. Either way dblMoji_X/Y get a start that centres the text on the span, offset
 		' sideways by dblHANARE × scale. Example: span 200 and text width 120 give a start 40 in
 		' from the first point.
-		Dim jwcts As jwc_temp_read = CL
-
 		blnMoji_Ichi = False
 
 		If Houkou = "x" Then
@@ -1454,7 +1450,7 @@ Friend Class surabudan1
 			End If
 
 			dblMoji_X = (x(Kiten_1, 0) + (Math.Abs(x(Kiten_2, 0) - x(Kiten_1, 0)) - Mojiretsu_Haba_Calc(Str_moji, Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) / 2)
-			dblMoji_Y = x(Kiten_1, 1) + (Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(("&H" & jwcts.JwcTempData.SudtHeader.strDefGlay) + 1))
+			dblMoji_Y = x(Kiten_1, 1) + (Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * CL.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1))
 		Else
 			If (Math.Abs(x(Kiten_2, 1) - x(Kiten_1, 1)) - Mojiretsu_Haba_Calc(Str_moji, Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) > 0 Then
 				blnMoji_Ichi = False
@@ -1462,7 +1458,7 @@ Friend Class surabudan1
 				blnMoji_Ichi = True
 			End If
 
-			dblMoji_X = x(Kiten_1, 0) - (Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * jwcts.JwcTempData.SudtHeader.strHs(("&H" & jwcts.JwcTempData.SudtHeader.strDefGlay) + 1))
+			dblMoji_X = x(Kiten_1, 0) - (Working_Array.JwwSunpo.JwwSunpoState.dblHANARE * CL.JwcTempData.SudtHeader.strHs(("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1))
 
 			dblMoji_Y = (x(Kiten_1, 1) + ((x(Kiten_2, 1) - x(Kiten_1, 1)) - Mojiretsu_Haba_Calc(Str_moji, Working_Array.JwwSunpo.JwwSunpoState.intMOJINO)) / 2)
 		End If
