@@ -43,7 +43,6 @@ Friend Class surabudan1
 	Dim dblMoji_Y As Double ' 文字列Y座標
 	Dim blnMoji_Osamari As Boolean ' 文字列寸法内判定
 
-	Dim Dummy As Boolean
 	Dim Sunpou_Sen As New System.Text.StringBuilder
 	Dim dummy_lc As Short
 	Dim dummy_lt As Short
@@ -728,56 +727,56 @@ Friend Class surabudan1
 			Case Else
 
 				For intCount = 0 To UBound(dblKizyun_Sen)
-					Dummy = Hanten_Calc(dblKizyun_Sen, intCount) ' 基準線
+					Hanten_Calc(dblKizyun_Sen, intCount) ' 基準線
 				Next intCount
 
 				For intCount = 0 To UBound(dblSurabu_Upper)
-					Dummy = Hanten_Calc(dblSurabu_Upper, intCount) ' スラブ上部
+					Hanten_Calc(dblSurabu_Upper, intCount) ' スラブ上部
 				Next intCount
 
 				For intCount = 0 To UBound(dblSurabu_Lower)
-					Dummy = Hanten_Calc(dblSurabu_Lower, intCount) ' スラブ下部
+					Hanten_Calc(dblSurabu_Lower, intCount) ' スラブ下部
 				Next intCount
 
 				For intCount = 0 To UBound(dblFL_Mark)
-					Dummy = Hanten_Calc(dblFL_Mark, intCount) ' FLマーク
+					Hanten_Calc(dblFL_Mark, intCount) ' FLマーク
 				Next intCount
 
 				For intCount = 0 To UBound(dblTen_0)
-					Dummy = Hanten_Calc(dblTen_0, intCount) ' 寸法点
+					Hanten_Calc(dblTen_0, intCount) ' 寸法点
 				Next intCount
 
 				For intCount = 0 To UBound(dblTen_1)
-					Dummy = Hanten_Calc(dblTen_1, intCount) ' 寸法点（左）
+					Hanten_Calc(dblTen_1, intCount) ' 寸法点（左）
 				Next intCount
 
 				For intCount = 0 To UBound(dblTen_2)
-					Dummy = Hanten_Calc(dblTen_2, intCount) ' 寸法点（右）
+					Hanten_Calc(dblTen_2, intCount) ' 寸法点（右）
 				Next intCount
 
 				For intCount = 0 To UBound(dblHozyosen_Left)
-					Dummy = Hanten_Calc(dblHozyosen_Left, intCount) ' 補助線（左）
+					Hanten_Calc(dblHozyosen_Left, intCount) ' 補助線（左）
 				Next intCount
 
 				For intCount = 0 To UBound(dblHozyosen_Right)
-					Dummy = Hanten_Calc(dblHozyosen_Right, intCount) ' 補助線（右）
+					Hanten_Calc(dblHozyosen_Right, intCount) ' 補助線（右）
 				Next intCount
 
 				For intCount = 0 To UBound(dblHikidashi_0)
-					Dummy = Hanten_Calc(dblHikidashi_0, intCount) ' 引き出し線
+					Hanten_Calc(dblHikidashi_0, intCount) ' 引き出し線
 				Next intCount
 
 				For intCount = 0 To UBound(dblHikidashi_1)
-					Dummy = Hanten_Calc(dblHikidashi_1, intCount) ' 引き出し線
+					Hanten_Calc(dblHikidashi_1, intCount) ' 引き出し線
 				Next intCount
 
 				For intCount = 0 To UBound(dblHikidashi_2)
-					Dummy = Hanten_Calc(dblHikidashi_2, intCount) ' 引き出し線
+					Hanten_Calc(dblHikidashi_2, intCount) ' 引き出し線
 				Next intCount
 
 				' 文字列座標の反転処理
 				For intCount = 0 To UBound(dblMoji)
-					Dummy = Hanten_Moji_Calc(dblMoji, intCount)
+					Hanten_Moji_Calc(dblMoji, intCount)
 				Next intCount
 
 		End Select
@@ -794,55 +793,55 @@ Friend Class surabudan1
 			Case 0 To 4
 
 				For intCount = 0 To UBound(dblKizyun_Sen)
-					Dummy = Kaiten_Calc(dblKizyun_Sen, intCount) ' 基準線
+					Kaiten_Calc(dblKizyun_Sen, intCount) ' 基準線
 				Next intCount
 
 				For intCount = 0 To UBound(dblSurabu_Upper)
-					Dummy = Kaiten_Calc(dblSurabu_Upper, intCount) ' スラブ上部
+					Kaiten_Calc(dblSurabu_Upper, intCount) ' スラブ上部
 				Next intCount
 
 				For intCount = 0 To UBound(dblSurabu_Lower)
-					Dummy = Kaiten_Calc(dblSurabu_Lower, intCount) ' スラブ下部
+					Kaiten_Calc(dblSurabu_Lower, intCount) ' スラブ下部
 				Next intCount
 
 				For intCount = 0 To UBound(dblFL_Mark)
-					Dummy = Kaiten_Calc(dblFL_Mark, intCount) ' FLマーク
+					Kaiten_Calc(dblFL_Mark, intCount) ' FLマーク
 				Next intCount
 
 				For intCount = 0 To UBound(dblTen_0)
-					Dummy = Kaiten_Calc(dblTen_0, intCount) ' 寸法点
+					Kaiten_Calc(dblTen_0, intCount) ' 寸法点
 				Next intCount
 
 				For intCount = 0 To UBound(dblTen_1)
-					Dummy = Kaiten_Calc(dblTen_1, intCount) ' 寸法点（左）
+					Kaiten_Calc(dblTen_1, intCount) ' 寸法点（左）
 				Next intCount
 
 				For intCount = 0 To UBound(dblTen_2)
-					Dummy = Kaiten_Calc(dblTen_2, intCount) ' 寸法点（右）
+					Kaiten_Calc(dblTen_2, intCount) ' 寸法点（右）
 				Next intCount
 
 				For intCount = 0 To UBound(dblHozyosen_Left)
-					Dummy = Kaiten_Calc(dblHozyosen_Left, intCount) ' 補助線（左）
+					Kaiten_Calc(dblHozyosen_Left, intCount) ' 補助線（左）
 				Next intCount
 
 				For intCount = 0 To UBound(dblHozyosen_Right)
-					Dummy = Kaiten_Calc(dblHozyosen_Right, intCount) ' 補助線（右）
+					Kaiten_Calc(dblHozyosen_Right, intCount) ' 補助線（右）
 				Next intCount
 
 				For intCount = 0 To UBound(dblHikidashi_0)
-					Dummy = Kaiten_Calc(dblHikidashi_0, intCount) ' 引き出し線
+					Kaiten_Calc(dblHikidashi_0, intCount) ' 引き出し線
 				Next intCount
 
 				For intCount = 0 To UBound(dblHikidashi_1)
-					Dummy = Kaiten_Calc(dblHikidashi_1, intCount) ' 引き出し線
+					Kaiten_Calc(dblHikidashi_1, intCount) ' 引き出し線
 				Next intCount
 
 				For intCount = 0 To UBound(dblHikidashi_2)
-					Dummy = Kaiten_Calc(dblHikidashi_2, intCount) ' 引き出し線
+					Kaiten_Calc(dblHikidashi_2, intCount) ' 引き出し線
 				Next intCount
 
 				For intCount = 0 To UBound(dblMoji)
-					Dummy = Kaiten_Calc(dblMoji, intCount) ' 文字列
+					Kaiten_Calc(dblMoji, intCount) ' 文字列
 				Next intCount
 
 				For intCount = 0 To UBound(bytMoji_Houkou)
@@ -977,7 +976,6 @@ Friend Class surabudan1
 	''' <param name="intCount">点のカウント</param>
 	''' <returns></returns>
 	Public Function Kaiten_Calc(ByRef Taisyoten(,) As Double, ByVal intCount As Short) As Boolean
-		Dim blnKekka As Boolean
 		Dim dblTaisyoten(0, 1) As Double
 		Select Case Combo3.SelectedIndex
 			Case -1 ' なし
@@ -988,7 +986,7 @@ Friend Class surabudan1
 				' copied back.
 				dblTaisyoten(0, 0) = Taisyoten(intCount, 0)
 				dblTaisyoten(0, 1) = Taisyoten(intCount, 1)
-				blnKekka = Afaine_Calc(dblTaisyoten, intCount)
+				Afaine_Calc(dblTaisyoten, intCount)
 				Taisyoten(intCount, 0) = dblTaisyoten(0, 0)
 				Taisyoten(intCount, 1) = dblTaisyoten(0, 1)
 		End Select
