@@ -190,8 +190,6 @@ Friend Class surabudan1
 
 		' 図面情報保管変数
 		Dim dblHanare As Double ' スラブはなれ距離
-		Dim dblTui As Double ' 補助線と寸法線クリア距離
-		Dim dblTemp_1 As Double ' 追い出しから寸法点までの距離
 		Dim intCount As Short ' カウント用
 
 		With CL
@@ -465,9 +463,7 @@ Friend Class surabudan1
 	''' </summary>
 	Public Sub Coordinates_Data_Set()
 
-		Dim dblTui As Double
 		Dim dblTemp_1 As Double
-		Dim dblSouan_Dansa As Double
 
 		Get_State() ' 入力された数値の取込み
 		surabudan2_read() ' ファイル内容の読み込み
@@ -872,9 +868,6 @@ Friend Class surabudan1
 	Public Function Afaine_Calc(ByRef dblTarget(,) As Double, ByVal intCount As Short) As Boolean
 		Dim dblRotates_X As Double ' 対象点座標−回転中心座標X
 		Dim dblRotates_Y As Double ' 対象点座標−回転中心座標Y
-		Dim dblKaiten As Double ' 回転角　ラジアン角度
-		Dim dblNokori_1 As Double ' 回転後座標　移動量　ターゲットX
-		Dim dblNokori_2 As Double ' 回転後座標　移動量　ターゲットY
 
 		Afaine_Calc = True
 
@@ -1728,9 +1721,8 @@ Friend Class surabudan1
 	''' HEX に変換可能な文字列か判定する
 	''' </summary>
 	Private Function IsHex(ByVal strString As String) As Boolean
-		Dim num As Integer
 		Try
-			num = Convert.ToInt32(strString, 16)
+			Convert.ToInt32(strString, 16)
 			Return True
 		Catch ex As FormatException
 			Return False
