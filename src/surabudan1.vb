@@ -479,13 +479,10 @@ Friend Class surabudan1
 		' 基準線
 		dblKizyun_Sen(0, 0) = dblKitenX - (dblSp2_0 + dblSp2_1 + dblSp2_2)
 		dblKizyun_Sen(0, 1) = dblKitenY
-		With surabudan2
-			' Right end of the reference line is the slab width plus Sp2_3 (slab beyond the step),
-			' Sp2_4 (out to the right dimension line) and Sp2_5 beyond that. The left end mirrors
-			' this with Sp2_2, Sp2_1 and Sp2_0.
-			dblKizyun_Sen(1, 0) = dblKitenX + dblSp1_0 + dblSp2_3 + dblSp2_4 + dblSp2_5
-
-		End With
+		' Right end of the reference line is the slab width plus Sp2_3 (slab beyond the step),
+		' Sp2_4 (out to the right dimension line) and Sp2_5 beyond that. The left end mirrors
+		' this with Sp2_2, Sp2_1 and Sp2_0.
+		dblKizyun_Sen(1, 0) = dblKitenX + dblSp1_0 + dblSp2_3 + dblSp2_4 + dblSp2_5
 		dblKizyun_Sen(1, 1) = dblKitenY
 
 		' スラブ上部
