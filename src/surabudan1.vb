@@ -1546,10 +1546,10 @@ Friend Class surabudan1
 	''' <returns></returns>
 	Public Function Moji_Houkou_Henkan(ByVal Moji_Houkou As Byte) As Byte
 
-		' 水平  0 
-		' 垂直  1 
-		' 鉛直  2 
-		' 垂直  3
+		' 上水平  0
+		' 下垂直  1
+		' 下水平  2
+		' 上垂直  3
 
 		Select Case Combo2.SelectedIndex
 			Case -1, 0 ' なし
