@@ -1,7 +1,7 @@
 Imports System.Drawing
 
 ''' <summary>
-''' One test a job, through the forms as the program joins them.
+''' What the program does for its user, through the forms as the program joins them.
 ''' </summary>
 Public Class JobTests
     Inherits TestHost
